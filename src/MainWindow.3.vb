@@ -196,7 +196,7 @@ Partial Public Class MainWindow
             ElseIf data.id = "superSourceControlStyle" Then
                 If data.value IsNot Nothing AndAlso data.value.Count > 0 Then
                     SafeUpdateControl(NewFirmwareForm.ComboBoxSuperSource, Sub()
-                                                                               Return
+                                                                               NewFirmwareForm.ComboBoxSuperSource.SelectedIndex = data.value(0).GetInt32()
                                                                            End Sub)
                 End If
 
@@ -213,10 +213,12 @@ Partial Public Class MainWindow
 
                     If value0 = 0 Then
                         SafeUpdateControl(NewFirmwareForm.TextBoxStill1X, Sub()
+                                                                              NewFirmwareForm.TextBoxStill1X.Text = value1
                                                                           End Sub)
 
                     Else
                         SafeUpdateControl(NewFirmwareForm.TextBoxStill2X, Sub()
+                                                                              NewFirmwareForm.TextBoxStill2X.Text = value1
                                                                           End Sub)
 
                     End If
@@ -231,12 +233,12 @@ Partial Public Class MainWindow
 
                     If value0 = 0 Then
                         SafeUpdateControl(NewFirmwareForm.TextBoxStill1Y, Sub()
-                                                                              Return
+                                                                              NewFirmwareForm.TextBoxStill1Y.Text = value1
                                                                           End Sub)
 
                     Else
                         SafeUpdateControl(NewFirmwareForm.TextBoxStill2Y, Sub()
-                                                                              Return
+                                                                              NewFirmwareForm.TextBoxStill2Y.Text = value1
                                                                           End Sub)
 
                     End If
@@ -261,7 +263,7 @@ Partial Public Class MainWindow
 
 
                         SafeUpdateControl(HpfControlsArray(value0).CheckBoxaudioHPFEnable, Sub()
-                                                                                               Return
+                                                                                               HpfControlsArray(value0).CheckBoxaudioHPFEnable.Checked = value1
                                                                                            End Sub)
                     End If
                 End If
@@ -277,8 +279,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
 
 
                         SafeUpdateControl(HpfControlsArray(value0).audioHPFFrequency, Sub()
-                                                                                          Return
-
+                                                                                          HpfControlsArray(value0).audioHPFFrequency.Text = value1
                                                                                       End Sub)
 
                     End If
@@ -297,9 +298,8 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
                     If value0 >= 0 AndAlso value0 < HpfControlsArray.Length Then
 
 
-                        SafeUpdateControl(HpfControlsArray(value0).audioHPFFrequency, Sub()
-                                                                                          Return
-
+                        SafeUpdateControl(HpfControlsArray(value0).audioHPFSlope, Sub()
+                                                                                          HpfControlsArray(value0).audioHPFSlope.Text = value1
                                                                                       End Sub)
 
                     End If
@@ -320,7 +320,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
 
 
                         SafeUpdateControl(GateControlsArray(value0).CheckBoxaudioNoiseGateEnable, Sub()
-                                                                                                      Return
+                                                                                                      GateControlsArray(value0).CheckBoxaudioNoiseGateEnable.Checked = value1
                                                                                                   End Sub)
 
                     End If
@@ -337,7 +337,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
 
 
                         SafeUpdateControl(GateControlsArray(value0).audioNoiseGateThreshold, Sub()
-                                                                                                 Return
+                                                                                                 GateControlsArray(value0).audioNoiseGateThreshold.Text = value1
                                                                                              End Sub)
 
                     End If
@@ -356,7 +356,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
 
 
                         SafeUpdateControl(GateControlsArray(value0).audioNoiseGateAttackTime, Sub()
-                                                                                                  Return
+                                                                                                  GateControlsArray(value0).audioNoiseGateAttackTime.Text = value1
                                                                                               End Sub)
 
                     End If
@@ -373,7 +373,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
 
 
                         SafeUpdateControl(GateControlsArray(value0).audioNoiseGateHoldTime, Sub()
-                                                                                                Return
+                                                                                                GateControlsArray(value0).audioNoiseGateHoldTime.Text = value1
                                                                                             End Sub)
 
                     End If
@@ -390,7 +390,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
 
 
                         SafeUpdateControl(GateControlsArray(value0).audioNoiseGateReleaseTime, Sub()
-                                                                                                   Return
+                                                                                                   GateControlsArray(value0).audioNoiseGateReleaseTime.Text = value1
                                                                                                End Sub)
 
                     End If
@@ -407,7 +407,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
 
 
                         SafeUpdateControl(GateControlsArray(value0).audioNoiseGateRange, Sub()
-                                                                                             Return
+                                                                                             GateControlsArray(value0).audioNoiseGateRange.Text = value1
                                                                                          End Sub)
 
                     End If
@@ -427,7 +427,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
 
 
                         SafeUpdateControl(CompressorControlsArray(value0).CheckBoxaudioCompressorEnable, Sub()
-                                                                                                             Return
+                                                                                                             CompressorControlsArray(value0).CheckBoxaudioCompressorEnable.Checked = value1
                                                                                                          End Sub)
                     End If
                 End If
@@ -443,7 +443,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
 
 
                         SafeUpdateControl(CompressorControlsArray(value0).audioCompressorThreshold, Sub()
-                                                                                                        Return
+                                                                                                        CompressorControlsArray(value0).audioCompressorThreshold.Text = value1
                                                                                                     End Sub)
 
                     End If
@@ -460,7 +460,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
 
 
                         SafeUpdateControl(CompressorControlsArray(value0).audioCompressorRatio, Sub()
-                                                                                                    Return
+                                                                                                    CompressorControlsArray(value0).audioCompressorRatio.Text = value1
                                                                                                 End Sub)
 
                     End If
@@ -477,7 +477,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
 
 
                         SafeUpdateControl(CompressorControlsArray(value0).audioCompressorAttackTime, Sub()
-                                                                                                         Return
+                                                                                                         CompressorControlsArray(value0).audioCompressorAttackTime.Text = value1
                                                                                                      End Sub)
 
                     End If
@@ -494,7 +494,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
 
 
                         SafeUpdateControl(CompressorControlsArray(value0).audioCompressorReleaseTime, Sub()
-                                                                                                          Return
+                                                                                                          CompressorControlsArray(value0).audioCompressorReleaseTime.Text = value1
                                                                                                       End Sub)
 
                     End If
@@ -511,7 +511,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
 
 
                         SafeUpdateControl(CompressorControlsArray(value0).audioCompressorGain, Sub()
-                                                                                                   Return
+                                                                                                   CompressorControlsArray(value0).audioCompressorGain.Text = value1
                                                                                                End Sub)
 
                     End If
@@ -525,7 +525,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
                     Dim value1 As Boolean = data.value(1).GetInt16() = 1
 
                     SafeUpdateControl(NewFirmwareForm.ProgramAudioControl0.CheckBoxaudioLimiterEnable, Sub()
-                                                                                                           Return
+                                                                                                           NewFirmwareForm.ProgramAudioControl0.CheckBoxaudioLimiterEnable.Checked = value1
                                                                                                        End Sub)
 
 
@@ -537,7 +537,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
                     Dim value1 As String = data.value(1).GetDouble().ToString("F1", CultureInfo.InvariantCulture)
 
                     SafeUpdateControl(NewFirmwareForm.ProgramAudioControl0.audioLimiterThreshold, Sub()
-                                                                                                      Return
+                                                                                                      NewFirmwareForm.ProgramAudioControl0.audioLimiterThreshold.Text = value1
                                                                                                   End Sub)
 
                 End If
@@ -548,7 +548,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
                     Dim value1 As String = data.value(1).GetDouble().ToString("F1", CultureInfo.InvariantCulture)
 
                     SafeUpdateControl(NewFirmwareForm.ProgramAudioControl0.audioLimiterAttackTime, Sub()
-                                                                                                       Return
+                                                                                                       NewFirmwareForm.ProgramAudioControl0.audioLimiterAttackTime.Text = value1
                                                                                                    End Sub)
 
                 End If
@@ -558,7 +558,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
                     Dim value1 As String = data.value(1).GetDouble().ToString("F1", CultureInfo.InvariantCulture)
 
                     SafeUpdateControl(NewFirmwareForm.ProgramAudioControl0.audioLimiterReleaseTime, Sub()
-                                                                                                        Return
+                                                                                                        NewFirmwareForm.ProgramAudioControl0.audioLimiterReleaseTime.Text = value1
                                                                                                     End Sub)
 
                 End If
@@ -568,7 +568,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
                     Dim value1 As String = data.value(1).GetDouble().ToString("F1", CultureInfo.InvariantCulture)
 
                     SafeUpdateControl(NewFirmwareForm.ProgramAudioControl0.audioLimiterGain, Sub()
-                                                                                                 Return
+                                                                                                 NewFirmwareForm.ProgramAudioControl0.audioLimiterGain.Text = value1
                                                                                              End Sub)
 
                 End If
@@ -585,7 +585,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
                     Dim value1 As Boolean = data.value(0).GetInt16() = 1
 
                     SafeUpdateControl(NewFirmwareForm.AutoSwitching0.CheckBoxautoSwitchingEnable, Sub()
-                                                                                                      Return
+                                                                                                      NewFirmwareForm.AutoSwitching0.CheckBoxautoSwitchingEnable.Checked = value1
                                                                                                   End Sub)
 
                 End If
@@ -598,12 +598,12 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
                     ' Only selectors 0 and 1 have a target; any other value is ignored.
                     If value0 = 0 Then
                         SafeUpdateControl(NewFirmwareForm.AutoSwitching0.autoSwitchingAudioThreshold0, Sub()
-                                                                                                           Return
+                                                                                                           NewFirmwareForm.AutoSwitching0.autoSwitchingAudioThreshold0.Text = value1
                                                                                                        End Sub)
 
                     ElseIf value0 = 1 Then
                         SafeUpdateControl(NewFirmwareForm.AutoSwitching0.autoSwitchingAudioThreshold1, Sub()
-                                                                                                           Return
+                                                                                                           NewFirmwareForm.AutoSwitching0.autoSwitchingAudioThreshold1.Text = value1
                                                                                                        End Sub)
 
                     End If
@@ -617,13 +617,13 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
                     If value0 = 0 Then
 
                         SafeUpdateControl(NewFirmwareForm.AutoSwitching0.ComboBoxautoSwitchingAudioSource0, Sub()
-                                                                                                               Return
+                                                                                                               NewFirmwareForm.AutoSwitching0.ComboBoxautoSwitchingAudioSource0.SelectedIndex = value1
                                                                                                            End Sub)
 
 
                     ElseIf value0 = 1 Then
                         SafeUpdateControl(NewFirmwareForm.AutoSwitching0.ComboBoxautoSwitchingAudioSource1, Sub()
-                                                                                                               Return
+                                                                                                               NewFirmwareForm.AutoSwitching0.ComboBoxautoSwitchingAudioSource1.SelectedIndex = value1
                                                                                                            End Sub)
 
 
@@ -637,19 +637,19 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
 
                     If value0 = 0 Then
 
-                        SafeUpdateControl(NewFirmwareForm.AutoSwitching0.ComboBoxautoSwitchingAudioSource0, Sub()
-                                                                                                               Return
+                        SafeUpdateControl(NewFirmwareForm.AutoSwitching0.ComboBoxautoSwitchingVideoMapping0, Sub()
+                                                                                                               NewFirmwareForm.AutoSwitching0.ComboBoxautoSwitchingVideoMapping0.SelectedIndex = value1
                                                                                                            End Sub)
 
 
                     ElseIf value0 = 1 Then
-                        SafeUpdateControl(NewFirmwareForm.AutoSwitching0.ComboBoxautoSwitchingAudioSource1, Sub()
-                                                                                                               Return
+                        SafeUpdateControl(NewFirmwareForm.AutoSwitching0.ComboBoxautoSwitchingVideoMapping1, Sub()
+                                                                                                               NewFirmwareForm.AutoSwitching0.ComboBoxautoSwitchingVideoMapping1.SelectedIndex = value1
                                                                                                            End Sub)
 
                     ElseIf value0 = 2 Then
-                        SafeUpdateControl(NewFirmwareForm.AutoSwitching0.ComboBoxautoSwitchingAudioSource1, Sub()
-                                                                                                               Return
+                        SafeUpdateControl(NewFirmwareForm.AutoSwitching0.ComboBoxautoSwitchingVideoMapping2, Sub()
+                                                                                                               NewFirmwareForm.AutoSwitching0.ComboBoxautoSwitchingVideoMapping2.SelectedIndex = value1
                                                                                                            End Sub)
 
                     End If
