@@ -1,0 +1,111 @@
+Imports System.IO
+Imports System.Reflection
+Imports DeviceStub
+
+' Starts the program as its own start does (the VB application framework on an STA thread), in a
+' temporary working folder, with the device stand-in listening on 127.0.0.1.
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramFixture)
+End Class
+
+Public Class ProgramFixture
+    Implements IDisposable
+
+    Public Shared Window As MainWindow
+    Public Shared Device As Device
+
+    Shared Sub New()
+        Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        StartDevice()
+        StartProgram()
+    End Sub
+
+    ' Ends the program as a user does, so that its UI thread is done before the test domain unloads.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI(Sub() Window.Close())
+        Device.Stop()
+    End Sub
+
+    Public Shared Sub StartDevice()
+        Device = New Device(Path.Combine(Path.GetDirectoryName(GetType(Device).Assembly.Location), "device-state.json"))
+        Device.MacroRunTime = 800
+        Device.Start("127.0.0.1")
+    End Sub
+
+    Public Shared Sub StartProgram()
+        Dim thread As New Thread(Sub() Global.Gostream_vezerles.My.MyProject.Application.Run(New String() {}))
+        thread.SetApartmentState(ApartmentState.STA)
+        thread.Start()
+        WaitUntil(Function() If(OpenForm(Of MainWindow)()?.Controls.Find("CustomTitleLabel", True).Any(), False))
+        Window = OpenForm(Of MainWindow)()
+    End Sub
+
+    Public Shared Function OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso f.IsHandleCreated)
+    End Function
+
+    Public Shared Sub WaitUntil(condition As Func(Of Boolean), Optional seconds As Integer = 10)
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(seconds)
+        Do Until condition()
+            Assert.True(DateTime.Now < deadline, "timed out")
+            Thread.Sleep(50)
+        Loop
+    End Sub
+
+    ' Runs on the program's UI thread.
+    Public Shared Sub UI(action As Action)
+        Window.Invoke(action)
+    End Sub
+
+    Public Shared Function Read(Of T)(value As Func(Of T)) As T
+        Return CType(Window.Invoke(value), T)
+    End Function
+
+    ' Raises a protected event raiser (OnKeyDown, OnMouseWheel, OnClick, OnEnter) as a user's input would.
+    Public Shared Sub Raise(control As Control, name As String, args As EventArgs)
+        UI(Sub() GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {args}))
+    End Sub
+
+    Public Shared Sub Wheel(control As Control, delta As Integer)
+        Raise(control, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, delta))
+    End Sub
+
+    Public Shared Sub Connect()
+        If Read(Function() Window.ConnectButton.Text) = "Disconnect" Then Return
+        UI(Sub()
+               Window.TextBoxIP.Text = "127.0.0.1"
+               Window.ConnectButton.PerformClick()
+           End Sub)
+        WaitUntil(Function() Read(Function() Window.ConnectButton.Text) = "Disconnect")
+        WaitUntil(Function() Sent("getMacroInfoAll").Any())
+        Thread.Sleep(300)
+    End Sub
+
+    Public Shared Sub Disconnect()
+        If Read(Function() Window.ConnectButton.Text) <> "Disconnect" Then Return
+        UI(Sub() Window.ConnectButton.PerformClick())
+        WaitUntil(Function() Read(Function() Window.ConnectButton.Text) = "Connect")
+    End Sub
+
+    ' The requests of one id that the stand-in has received, as their value arrays.
+    Public Shared Function Sent(id As String, Optional type As String = Nothing) As List(Of String)
+        SyncLock Device.State
+            Return Device.Requests.Where(Function(r) r("id").ToString() = id AndAlso (type Is Nothing OrElse r("type").ToString() = type)) _
+                                  .Select(Function(r) If(r("value")?.ToJsonString(), "")).ToList()
+        End SyncLock
+    End Function
+
+    ' What the stand-in holds for an id, or for one index of an indexed id.
+    Public Shared Function Held(id As String, Optional index As String = Nothing) As String
+        SyncLock Device.State
+            Return If(index Is Nothing, Device.State(id), Device.State(id)(index)).ToJsonString()
+        End SyncLock
+    End Function
+
+    ' The colour of a button's background image: normal, preview or program.
+    Public Shared Function Shade(button As Button) As Color
+        Return Read(Function() CType(button.BackgroundImage, Bitmap).GetPixel(0, 0))
+    End Function
+
+End Class
