@@ -16,6 +16,7 @@ Public Class ProgramFixture
     Public Shared Device As Device
 
     Shared Sub New()
+        Console.SetOut(TextWriter.Null)
         Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
         StartDevice()
         StartProgram()
@@ -33,16 +34,32 @@ Public Class ProgramFixture
         Device.Start("127.0.0.1")
     End Sub
 
+    Private Shared ReadOnly startAgain As New AutoResetEvent(False)
+    Private Shared uiThread As Thread
+
+    ' Mono runs the continuations of a window's Async Subs on the first UI thread only, so a start
+    ' after a close runs on that same thread.
     Public Shared Sub StartProgram()
-        Dim thread As New Thread(Sub() Global.Gostream_vezerles.My.MyProject.Application.Run(New String() {}))
-        thread.SetApartmentState(ApartmentState.STA)
-        thread.Start()
+        If uiThread Is Nothing Then
+            uiThread = New Thread(Sub()
+                                      Do
+                                          Global.Gostream_vezerles.My.MyProject.Application.Run(New String() {})
+                                          startAgain.WaitOne()
+                                      Loop
+                                  End Sub) With {.IsBackground = True}
+            uiThread.SetApartmentState(ApartmentState.STA)
+            uiThread.Start()
+        Else
+            startAgain.Set()
+        End If
         WaitUntil(Function() If(OpenForm(Of MainWindow)()?.Controls.Find("CustomTitleLabel", True).Any(), False))
         Window = OpenForm(Of MainWindow)()
+        ' Mono may run an Invoke from here while Load is still restoring the fields.
+        Thread.Sleep(500)
     End Sub
 
     Public Shared Function OpenForm(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso f.IsHandleCreated)
+        Return Application.OpenForms.OfType(Of T)().LastOrDefault(Function(f) f.Visible AndAlso f.IsHandleCreated AndAlso Not f.IsDisposed)
     End Function
 
     Public Shared Sub WaitUntil(condition As Func(Of Boolean), Optional seconds As Integer = 10)
