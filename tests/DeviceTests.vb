@@ -36,7 +36,10 @@ Public Class DeviceTests
 
         Device.Stop()
         Try
-            UI(Sub() Window.ConnectButton.PerformClick())
+            UI(Sub()
+                   Window.TextBoxIP.Text = "127.0.0.1"
+                   Window.ConnectButton.PerformClick()
+               End Sub)
             Thread.Sleep(1000)
             Assert.Equal("Connect", Read(Function() Window.ConnectButton.Text))
         Finally
@@ -96,20 +99,11 @@ Public Class DeviceTests
         Assert.Equal(1, Sent("autoTransition", "set").Count)
     End Sub
 
-    Private Shared Function Frame(json As String, Optional crcSlip As Integer = 0) As Byte()
-        Dim payload As Byte() = Encoding.UTF8.GetBytes(json)
-        Dim frameBytes As New List(Of Byte) From {&HEB, &HA6, 0, CByte((payload.Length + 2) And &HFF), CByte((payload.Length + 2) >> 8)}
-        frameBytes.AddRange(payload)
-        Dim crc As Integer = &HFFFF
-        For Each b In frameBytes
-            crc = crc Xor b
-            For bit As Integer = 0 To 7
-                crc = If((crc And 1) <> 0, (crc >> 1) Xor &HA001, crc >> 1)
-            Next
-        Next
-        crc = crc Xor crcSlip
-        frameBytes.AddRange({CByte(crc And &HFF), CByte(crc >> 8)})
-        Return frameBytes.ToArray()
+    ' A frame as the program's own PackData writes it; crcSlip flips bits of its CRC.
+    Private Shared Function Frame(json As String, Optional crcSlip As Byte = 0) As Byte()
+        Dim packed As Byte() = GetType(MainWindow).GetMethod("PackData", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Encoding.UTF8.GetBytes(json)})
+        packed(packed.Length - 1) = packed(packed.Length - 1) Xor crcSlip
+        Return packed
     End Function
 
     <Fact>
@@ -120,7 +114,11 @@ Public Class DeviceTests
         listener.Start()
         Try
             Dim accepted = listener.AcceptTcpClientAsync()
-            Connect()
+            UI(Sub()
+                   Window.TextBoxIP.Text = "127.0.0.1"
+                   Window.ConnectButton.PerformClick()
+               End Sub)
+            WaitUntil(Function() Read(Function() Window.ConnectButton.Text) = "Disconnect")
             Using stream As NetworkStream = accepted.Result.GetStream()
                 Dim send = Sub(bytes As Byte()) stream.Write(bytes, 0, bytes.Length)
                 send(Frame("{""id"":""pgmIndex"",""type"":""get"",""value"":[5]}"))

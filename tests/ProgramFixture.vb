@@ -90,12 +90,13 @@ Public Class ProgramFixture
 
     Public Shared Sub Connect()
         If Read(Function() Window.ConnectButton.Text) = "Disconnect" Then Return
+        Dim requests As Integer = Sent("getMacroInfoAll").Count
         UI(Sub()
                Window.TextBoxIP.Text = "127.0.0.1"
                Window.ConnectButton.PerformClick()
            End Sub)
         WaitUntil(Function() Read(Function() Window.ConnectButton.Text) = "Disconnect")
-        WaitUntil(Function() Sent("getMacroInfoAll").Any())
+        WaitUntil(Function() Sent("getMacroInfoAll").Count > requests)
         Thread.Sleep(300)
     End Sub
 
