@@ -30,7 +30,6 @@ Public Class ProgramFixture
 
     Public Shared Sub StartDevice()
         Device = New Device(Path.Combine(Path.GetDirectoryName(GetType(Device).Assembly.Location), "device-state.json"))
-        Device.MacroRunTime = 800
         Device.Start("127.0.0.1")
     End Sub
 

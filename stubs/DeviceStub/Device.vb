@@ -16,7 +16,7 @@ Public Class Device
     Public ReadOnly State As JsonObject
     ' Every request received, in order.
     Public ReadOnly Requests As New List(Of JsonObject)
-    Public MacroRunTime As Integer = 1500
+    Private Const MacroRunTime As Integer = 1500
 
     Private listener As TcpListener
     Private ReadOnly clients As New List(Of NetworkStream)
