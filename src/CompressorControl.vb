@@ -45,7 +45,7 @@ Public Class CompressorControl
                 Case "audioCompressorReleaseTime"
                     ' Release steps by 5 per notch, or 50 with Ctrl, and stays within 5 to 200.
                     value = Math.Max(5, Math.Min(200, value + delta * multiplierRelease)) ' Adjust release time
-                    targetInput.Text = value.ToString()
+                    targetInput.Text = value.ToString(CultureInfo.InvariantCulture)
                     Await MainWindow.JSONSend("{""id"":""audioCompressorReleaseTime"",""type"":""set"",""value"":[" & mixerNum & "," & targetInput.Text & "]}")
                     Exit Select
                 Case "audioCompressorGain"

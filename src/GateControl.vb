@@ -36,22 +36,22 @@ Public Class GateControl
 
             Case "audioNoiseGateAttackTime" ' ms
                 val = Math.Max(0, Math.Min(1000, val + wheelDirection * timeStep))
-                txt.Text = val.ToString()
+                txt.Text = val.ToString(Globalization.CultureInfo.InvariantCulture)
                 Await MainWindow.JSONSend("{""id"":""audioNoiseGateAttackTime"",""type"":""set"",""value"":[" & i & "," & txt.Text & "]}")
 
             Case "audioNoiseGateHoldTime" ' ms
                 val = Math.Max(50, Math.Min(2000, val + wheelDirection * timeStep))
-                txt.Text = val.ToString()
+                txt.Text = val.ToString(Globalization.CultureInfo.InvariantCulture)
                 Await MainWindow.JSONSend("{""id"":""audioNoiseGateHoldTime"",""type"":""set"",""value"":[" & i & "," & txt.Text & "]}")
 
             Case "audioNoiseGateReleaseTime" ' ms
                 val = Math.Max(50, Math.Min(2000, val + wheelDirection * timeStep))
-                txt.Text = val.ToString()
+                txt.Text = val.ToString(Globalization.CultureInfo.InvariantCulture)
                 Await MainWindow.JSONSend("{""id"":""audioNoiseGateReleaseTime"",""type"":""set"",""value"":[" & i & "," & txt.Text & "]}")
 
             Case "audioNoiseGateRange" ' dB
                 val = Math.Max(-100, Math.Min(0, val + wheelDirection * rangeStep))
-                txt.Text = val.ToString()
+                txt.Text = val.ToString(Globalization.CultureInfo.InvariantCulture)
                 Await MainWindow.JSONSend("{""id"":""audioNoiseGateRange"",""type"":""set"",""value"":[" & i & "," & txt.Text & "]}")
         End Select
     End Sub

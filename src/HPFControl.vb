@@ -25,7 +25,7 @@ Public Class HPFControl
                 Case "audioHPFSlope"
                     ' Slope steps 6 per notch, clamped to 6..24: 12 plus one notch gives 18.
                     inputValue = Math.Max(6, Math.Min(24, inputValue + delta * stepValue1)) ' Change the factor to -1 to invert the direction
-                    textBox.Text = inputValue.ToString()
+                    textBox.Text = inputValue.ToString(System.Globalization.CultureInfo.InvariantCulture)
                     Await MainWindow.JSONSend("{""id"":""audioHPFSlope"",""type"":""set"",""value"":[" & selectedIndexLocal & "," & textBox.Text & "]}")
             End Select
 

@@ -286,10 +286,9 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
                 End If
             ElseIf data.id = "audioHPFSlope" Then
                 If data.value IsNot Nothing AndAlso data.value.Count > 0 Then
-                    ' ToString with no arguments uses the current culture. Under a culture with a
-                    ' decimal comma, 12.5 becomes "12,5", unlike the invariant "F2" text of the
-                    ' neighbouring branches.
-                    Dim value1 As String = data.value(1).GetDouble().ToString
+                    ' The invariant culture keeps a decimal point, as the "F2" text of the
+                    ' neighbouring branches does, but without a fixed number of decimals.
+                    Dim value1 As String = data.value(1).GetDouble().ToString(CultureInfo.InvariantCulture)
                     Dim value0 As Int16 = data.value(0).GetInt16()
 
                     Dim HpfControlsArray() As HPFControl = {NewFirmwareForm.HpfControl0, NewFirmwareForm.HpfControl1, NewFirmwareForm.HpfControl2,
@@ -344,9 +343,9 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
                 End If
             ElseIf data.id = "audioNoiseGateAttackTime" Then
                 If data.value IsNot Nothing AndAlso data.value.Count > 0 Then
-                    ' Assigning a Double to a String converts with the current culture and full
-                    ' precision, not with the "F1" invariant format used for threshold and range.
-                    Dim value1 As String = data.value(1).GetDouble()
+                    ' The invariant culture keeps a decimal point at full precision, not with the
+                    ' "F1" format used for threshold and range.
+                    Dim value1 As String = data.value(1).GetDouble().ToString(CultureInfo.InvariantCulture)
                     Dim value0 As Int16 = data.value(0).GetInt16()
 
                     Dim GateControlsArray() As GateControl = {NewFirmwareForm.GateControl0, NewFirmwareForm.GateControl1, NewFirmwareForm.GateControl2,
@@ -363,7 +362,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
                 End If
             ElseIf data.id = "audioNoiseGateHoldTime" Then
                 If data.value IsNot Nothing AndAlso data.value.Count > 0 Then
-                    Dim value1 As String = data.value(1).GetDouble()
+                    Dim value1 As String = data.value(1).GetDouble().ToString(CultureInfo.InvariantCulture)
                     Dim value0 As Int16 = data.value(0).GetInt16()
 
                     Dim GateControlsArray() As GateControl = {NewFirmwareForm.GateControl0, NewFirmwareForm.GateControl1, NewFirmwareForm.GateControl2,
@@ -380,7 +379,7 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
                 End If
             ElseIf data.id = "audioNoiseGateReleaseTime" Then
                 If data.value IsNot Nothing AndAlso data.value.Count > 0 Then
-                    Dim value1 As String = data.value(1).GetDouble()
+                    Dim value1 As String = data.value(1).GetDouble().ToString(CultureInfo.InvariantCulture)
                     Dim value0 As Int16 = data.value(0).GetInt16()
 
                     Dim GateControlsArray() As GateControl = {NewFirmwareForm.GateControl0, NewFirmwareForm.GateControl1, NewFirmwareForm.GateControl2,

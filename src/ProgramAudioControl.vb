@@ -30,11 +30,11 @@ Public Class ProgramAudioControl
                     Await MainWindow.JSONSend("{""id"":""audioLimiterThreshold"",""type"":""set"",""value"":[" & currentIndex & "," & textBox.Text & "]}")
                 Case "audioLimiterAttackTime"
                     currentValue = Math.Max(0.0, Math.Min(10.0, currentValue + delta * largeStep))
-                    textBox.Text = currentValue.ToString()
+                    textBox.Text = currentValue.ToString(Globalization.CultureInfo.InvariantCulture)
                     Await MainWindow.JSONSend("{""id"":""audioLimiterAttackTime"",""type"":""set"",""value"":[" & currentIndex & "," & textBox.Text & "]}")
                 Case "audioLimiterReleaseTime"
                     currentValue = Math.Max(5.0, Math.Min(200.0, currentValue + delta * largeStep))
-                    textBox.Text = currentValue.ToString()
+                    textBox.Text = currentValue.ToString(Globalization.CultureInfo.InvariantCulture)
                     Await MainWindow.JSONSend("{""id"":""audioLimiterReleaseTime"",""type"":""set"",""value"":[" & currentIndex & "," & textBox.Text & "]}")
                 Case "audioLimiterGain"
                     currentValue = Math.Max(0.0, Math.Min(9.0, currentValue + delta * [step]))

@@ -58,4 +58,30 @@ Public Class NewFirmwareTests
         UI(Sub() form.Close())
     End Sub
 
+    ' Half a notch gives fractional values; a comma-decimal culture must not reach the JSON or the boxes.
+    <Fact>
+    Public Sub WheelUnderACommaDecimalCulture_SendsAndShowsDotDecimals()
+        Dim culture As Globalization.CultureInfo = Thread.CurrentThread.CurrentCulture
+        ' Invoke, and the receive task that the connect starts, run with this thread's culture.
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("hu-HU")
+        Try
+            Dim form As NewFirmware = OpenFirmware()
+            Dim ids As String() = {"audioCompressorReleaseTime", "audioNoiseGateAttackTime", "audioNoiseGateRange", "audioLimiterAttackTime", "audioLimiterReleaseTime"}
+            Dim boxes As TextBox() = {form.CompressorControl0.audioCompressorReleaseTime, form.GateControl0.audioNoiseGateAttackTime, form.GateControl0.audioNoiseGateRange,
+                                      form.ProgramAudioControl0.audioLimiterAttackTime, form.ProgramAudioControl0.audioLimiterReleaseTime}
+            For Each box In boxes
+                Wheel(box, 60)
+            Next
+            WaitUntil(Function() ids.All(Function(id) Sent(id, "set").Any()))
+            Assert.Equal({"[0,57.5]", "[0,17.5]", "[0,-39.5]", "[0,6.5]", "[0,97.5]"}, ids.Select(Function(id) Sent(id, "set").Last()))
+            ' The device's replies fill the boxes again.
+            Thread.Sleep(300)
+            Assert.Equal({"57.5", "17.5", "-39.5", "6.5", "97.5"}, Read(Function() boxes.Select(Function(b) b.Text).ToArray()))
+            UI(Sub() form.Close())
+        Finally
+            Thread.CurrentThread.CurrentCulture = culture
+            Disconnect()
+        End Try
+    End Sub
+
 End Class
