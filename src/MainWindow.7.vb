@@ -38,6 +38,9 @@ Partial Public Class MainWindow
             End If
 
             While Not token.IsCancellationRequested
+                ' With no input ticked a pass never waits, so the run ends here instead of spinning
+                ' on the UI thread.
+                If Not AutoCutCheckBoxes.Any(Function(c) c.Checked) Then Exit While
 
                 ' Loop thru all checked checkboxes and call the associated ButtonpgmIndex
                 Dim indexSequence As IEnumerable(Of Integer)

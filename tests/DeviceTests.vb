@@ -187,6 +187,23 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
+    Public Sub AutoCutWithNoInputTicked_StopsAtOnce_AndTheWindowStaysResponsive()
+        Connect()
+        Tick()
+        Try
+            Window.BeginInvoke(Sub() Window.AutoCutButton.PerformClick())
+            If Not Window.BeginInvoke(Sub() Return).AsyncWaitHandle.WaitOne(3000) Then
+                ' Ends the spinning loop so that the other tests can go on.
+                CType(GetType(MainWindow).GetField("autoCutCancellationTokenSource", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Window), CancellationTokenSource).Cancel()
+                Assert.Fail("the window froze")
+            End If
+            Assert.Equal(Color.FromArgb(110, 110, 110), Read(Function() Window.AutoCutButton.BackColor))
+        Finally
+            Tick(0, 1, 2, 3, 4, 5, 6, 7)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub MouseWheel_StepsTheIntervalBoxesWithinOneToSixty()
         UI(Sub()
                Window.AutoCutIntervalTextbox.Text = "5"
