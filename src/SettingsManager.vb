@@ -17,8 +17,11 @@ Module SettingsManager
         ' Ha már van JSON fájl, töltsük be
         If File.Exists(jsonFile) Then
             ' Existing sections are read first so that saving one form keeps the entries of every
-            ' other form in the file.
-            settings = JsonSerializer.Deserialize(Of Dictionary(Of String, Dictionary(Of String, Object)))(File.ReadAllText(jsonFile))
+            ' other form in the file. A file that does not parse is replaced by this form's section.
+            Try
+                settings = JsonSerializer.Deserialize(Of Dictionary(Of String, Dictionary(Of String, Object)))(File.ReadAllText(jsonFile))
+            Catch ex As JsonException
+            End Try
         End If
 
         ' Form vezérlők mentése

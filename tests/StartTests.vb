@@ -40,6 +40,18 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub SavingOverABrokenSettingsFile_WritesTheWindowsFieldsAfresh()
+        File.WriteAllText("i-lastdata.json", "{""MainWindow"": {""TextBoxIP"": ""1")
+        UI(Sub()
+               Window.TextBoxIP.Text = "127.0.0.1"
+               SettingsManager.MentesLastData(Window)
+           End Sub)
+        Using saved = Text.Json.JsonDocument.Parse(File.ReadAllText("i-lastdata.json"))
+            Assert.Equal("127.0.0.1", saved.RootElement.GetProperty("MainWindow").GetProperty("TextBoxIP").GetString())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AlwaysTop_SetsTopMost()
         UI(Sub() Window.chkAlwaysOnTop.Checked = True)
         Assert.True(Read(Function() Window.TopMost))
