@@ -117,8 +117,14 @@ Partial Public Class MainWindow
 
         While connected AndAlso Not token.IsCancellationRequested
             ' A read of 0 bytes means the remote side closed the stream; clearing connected then
-            ' ends this loop.
-            Dim bytesRead As Integer = Await stream.ReadAsync(localBuffer, 0, localBuffer.Length, token)
+            ' ends this loop. A read that fails while still connected (reset or dropped link) counts
+            ' the same.
+            Dim bytesRead As Integer
+            Try
+                bytesRead = Await stream.ReadAsync(localBuffer, 0, localBuffer.Length, token)
+            Catch ex As Exception When connected AndAlso Not token.IsCancellationRequested
+                bytesRead = 0
+            End Try
             If bytesRead > 0 Then
                 ' Add received data to the buffer
                 SyncLock receiveBuffer
