@@ -30,6 +30,10 @@ Public Class Macros
         FlowLayoutPanelButtons.Controls.Add(imageButton)
     End Sub
     Public Sub PopulateMacros(macroList As List(Of MainWindow.MacroEntry))
+        ' Clear does not dispose the removed panels, buttons and labels, so they are disposed here.
+        For Each oldPanel As Control In Me.FlowLayoutPanelButtons.Controls.Cast(Of Control)().ToList()
+            oldPanel.Dispose()
+        Next
         Me.FlowLayoutPanelButtons.Controls.Clear()
         ' Overrides the designer's BottomUp so buttons read left to right and wrap.
         Me.FlowLayoutPanelButtons.FlowDirection = FlowDirection.LeftToRight
@@ -259,7 +263,7 @@ Public Class Macros
             Me.MacroRuningStatusLabel.Text = $"Macro {MainWindow.MacroRunNumber + 1} is already running"
         Catch ex As Exception
             ' Handle other exceptions and update status label
-            Me.MacroRuningStatusLabel.Text = $"Macro {MainWindow.MacroRunNumber + 1} is already running"
+            Me.MacroRuningStatusLabel.Text = ex.Message
         End Try
     End Sub
     Sub New()

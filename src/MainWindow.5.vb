@@ -107,6 +107,8 @@ Partial Public Class MainWindow
             End If
         Catch ex As Exception
             ConnectButton.Text = "Connect"
+            tcpClient.Close()
+            AppendText($"Connection failed: {ex.Message}")
         End Try
     End Function
 
