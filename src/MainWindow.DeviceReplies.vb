@@ -14,7 +14,7 @@ Partial Public Class MainWindow
             End If
 
             ' Fejléc ellenőrzése
-            If packet(0) <> &HEB OrElse packet(1) <> &HA6 Then
+            If packet(0) <> HEAD1 OrElse packet(1) <> HEAD2 Then
                 Throw New Exception("Érvénytelen fejléc")
             End If
 

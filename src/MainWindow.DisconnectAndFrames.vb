@@ -72,7 +72,7 @@ Partial Public Class MainWindow
 
                 ' Resyncs by dropping one byte at a time until a 0xEB 0xA6 header starts the
                 ' buffer.
-                If receiveBuffer(0) <> &HEB OrElse receiveBuffer(1) <> &HA6 Then
+                If receiveBuffer(0) <> HEAD1 OrElse receiveBuffer(1) <> HEAD2 Then
                     receiveBuffer.RemoveAt(0)
                     Continue Do
                 End If
@@ -107,7 +107,7 @@ Partial Public Class MainWindow
                 Exit While
             End If
             ' Anything after the first bad header is ignored.
-            If fullData(index) <> &HEB OrElse fullData(index + 1) <> &HA6 Then
+            If fullData(index) <> HEAD1 OrElse fullData(index + 1) <> HEAD2 Then
                 Exit While
             End If
 

@@ -90,9 +90,9 @@ Partial Public Class MainWindow
         Dim packetLength As Integer = data.Length + 7
         Dim packet(packetLength - 1) As Byte
 
-        packet(0) = &HEB
-        packet(1) = &HA6
-        packet(2) = &H0
+        packet(0) = HEAD1
+        packet(1) = HEAD2
+        packet(2) = ProType
         ' The length field is the payload length plus 2, so it counts the payload and the CRC but
         ' not the 5 header bytes. For example, a 10-byte payload gives a 17-byte packet with a
         ' length field of 12. The conversion to UShort throws OverflowException if the payload is
