@@ -39,12 +39,12 @@ Public Class HelpWindow
         Dim ResourceName As String = "Gostream_vezerles.HelpWindow"
         'Resource Manager:
         Dim rm As New Resources.ResourceManager(ResourceName, GetType(HelpWindow).Assembly)
-        Dim DecodedName As String = MainWindow.HelpValtozo
-        Dim HelpText As String = rm.GetString(DecodedName)
+        Dim FormName As String = MainWindow.HelpValtozo
+        Dim HelpText As String = rm.GetString(FormName)
         If HelpText IsNot Nothing Then
             SugoSzoveg.Text = HelpText
         Else
-            SugoSzoveg.Text = "No help text found for " & DecodedName
+            SugoSzoveg.Text = "No help text found for " & FormName
         End If
     End Sub
 
@@ -69,7 +69,7 @@ Public Class HelpWindow
     Private Sub TitleBar_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs)
         isDragging = False
     End Sub
-    Private Sub OpenDirectory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExit.Click
+    Private Sub ButtonExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExit.Click
         Me.Close()
     End Sub
 #End Region

@@ -46,14 +46,14 @@ Partial Public Class MainWindow
 
     Private Async Function StartConnection() As Task
         ' Check if the IP address is provided and valid
-        IPAdress = TextBoxIP.Text
-        If String.IsNullOrWhiteSpace(IPAdress) Then
+        IPAddress = TextBoxIP.Text
+        If String.IsNullOrWhiteSpace(IPAddress) Then
             AppendText("Please enter a valid IP address.")
             Return
         End If
 
 
-        If Not System.Net.IPAddress.TryParse(IPAdress, Nothing) Then
+        If Not System.Net.IPAddress.TryParse(IPAddress, Nothing) Then
             AppendText("Invalid IP address. Please enter a correct IP.")
             Return
         End If
@@ -65,7 +65,7 @@ Partial Public Class MainWindow
 
         Try
             tcpClient = New TcpClient()
-            Dim connectTask As Task = tcpClient.ConnectAsync(IPAdress, 19010)
+            Dim connectTask As Task = tcpClient.ConnectAsync(IPAddress, 19010)
             Dim timeoutTask As Task = Task.Delay(2000) ' Set timeout to 2 seconds
             ' WhenAny does not cancel the connect attempt; on timeout the client is closed
             ' instead.
@@ -87,7 +87,7 @@ Partial Public Class MainWindow
                 Dim receiveCancellationToken As CancellationToken = receiveCancellationTokenSource.Token
                 Task.Run(Sub() ProcessDataQueueAsync(receiveCancellationToken))
 
-                AppendText($"Connected to {IPAdress}:19010")
+                AppendText($"Connected to {IPAddress}:19010")
 
                 Await JSONSend("{""id"":""deviceName"",""type"":""get""}")
                 ' The pause leaves time for the deviceName reply to arrive before
@@ -182,7 +182,7 @@ Partial Public Class MainWindow
             Dim id As Integer = Array.IndexOf(ButtonpgmIndex, clickedButton)
 
             ' Use the clickedButton in your logic here
-            ProgButtonCollor(id)
+            ProgButtonColor(id)
 
             Dim json As String = $"
         {{
@@ -216,7 +216,7 @@ Partial Public Class MainWindow
             Dim clickedButton As Button = DirectCast(sender, Button)
             Dim id As Integer = Array.IndexOf(ButtonpvwIndex, clickedButton)
 
-            PrevButtonCollor(id)
+            PrevButtonColor(id)
 
             Dim json As String = $"
         {{

@@ -148,9 +148,9 @@ Partial Public Class MainWindow
 
                     ' Már dolgozhatunk vele:
                     If data.id = "pgmIndex" Then
-                        ProgButtonCollor(idx)
+                        ProgButtonColor(idx)
                     Else
-                        PrevButtonCollor(idx)
+                        PrevButtonColor(idx)
                     End If
                 End If
 
@@ -721,9 +721,9 @@ NewFirmwareForm.HpfControl3, NewFirmwareForm.HpfControl4, NewFirmwareForm.HpfCon
         End If
     End Sub
 
-    Private Sub PrevButtonCollor(index As Integer)
+    Private Sub PrevButtonColor(index As Integer)
         If Me.InvokeRequired Then
-            Me.Invoke(New Action(Of Integer)(AddressOf PrevButtonCollor), index)
+            Me.Invoke(New Action(Of Integer)(AddressOf PrevButtonColor), index)
             ' Return is needed so the body does not run a second time on the calling thread after
             ' the UI-thread call has finished.
             Return

@@ -11,10 +11,10 @@ Partial Public Class MainWindow
     ''' Index is 0 to 7, matching the buttons built in Load. The previous highlight is cleared
     ''' first. An index outside that range, such as -1, leaves no button highlighted.
     ''' </summary>
-    Private Sub ProgButtonCollor(index As Integer)
+    Private Sub ProgButtonColor(index As Integer)
         If Me.InvokeRequired Then
             ' Invoke runs this call on the UI thread and waits for it there.
-            Me.Invoke(New Action(Of Integer)(AddressOf ProgButtonCollor), index)
+            Me.Invoke(New Action(Of Integer)(AddressOf ProgButtonColor), index)
             Return
         End If
 
@@ -468,7 +468,7 @@ Partial Public Class MainWindow
 #Region "Load"
     Private Async Sub MainWindow_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim versionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(Process.GetCurrentProcess().MainModule.FileName)
-        AppDatum = versionInfo.FileVersion
+        AppVersion = versionInfo.FileVersion
 
         ' Tooltip settings
         toolTip1.AutoPopDelay = 5000

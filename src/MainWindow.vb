@@ -88,7 +88,7 @@ Partial Public Class MainWindow
     Private connected As Boolean = False
     Private autocut As Boolean = False
     Private LoopTimeInterval As Double
-    Private IPAdress As String = ""
+    Private IPAddress As String = ""
     Const HEAD1 As Byte = &HEB ' Message head
     Const HEAD2 As Byte = &HA6
     Const ProType As Byte = 0  ' Client device protocol
@@ -123,7 +123,7 @@ Partial Public Class MainWindow
     Public MacroRunNumber As Short
     Public DeviceName As String = "Not connected"
     Public GoStreamNevUJ As String
-    Public AppDatum As String
+    Public AppVersion As String
     Dim toolTip1 As New ToolTip()
     Public HelpValtozo As String = "MainWindow"
 
