@@ -20,7 +20,7 @@ Public Class CompressorControl
                 multiplierRelease = 50
             End If
 
-            Dim mixerNum As Integer = CType(Me.FindForm(), Gostream_vezerles.NewFirmware).AudioMixerSelectedIndex
+            Dim mixerNum As Integer = CType(Me.FindForm(), NewFirmware).AudioMixerSelectedIndex
             ' This matches on the control Name, so the designer names must keep these exact
             ' strings.
             Select Case targetInput.Name
@@ -31,28 +31,23 @@ Public Class CompressorControl
                     targetInput.Text = value.ToString("F1", CultureInfo.InvariantCulture)
                     Await MainWindow.JSONSend("{""id"":""audioCompressorThreshold"",""type"":""set"",""value"":[" & mixerNum & "," & targetInput.Text & "]}")
 
-                    Exit Select
                 Case "audioCompressorRatio"
                     value = Math.Max(1.5, Math.Min(4.5, value + delta * multiplier)) ' Adjust ratio
                     targetInput.Text = value.ToString("F1", CultureInfo.InvariantCulture)
                     Await MainWindow.JSONSend("{""id"":""audioCompressorRatio"",""type"":""set"",""value"":[" & mixerNum & "," & targetInput.Text & "]}")
-                    Exit Select
                 Case "audioCompressorAttackTime"
                     value = Math.Max(0.1, Math.Min(10, value + delta * multiplier)) ' Adjust attack time
                     targetInput.Text = value.ToString("F1", CultureInfo.InvariantCulture)
                     Await MainWindow.JSONSend("{""id"":""audioCompressorAttackTime"",""type"":""set"",""value"":[" & mixerNum & "," & targetInput.Text & "]}")
-                    Exit Select
                 Case "audioCompressorReleaseTime"
                     ' Release steps by 5 per notch, or 50 with Ctrl, and stays within 5 to 200.
                     value = Math.Max(5, Math.Min(200, value + delta * multiplierRelease)) ' Adjust release time
                     targetInput.Text = value.ToString(CultureInfo.InvariantCulture)
                     Await MainWindow.JSONSend("{""id"":""audioCompressorReleaseTime"",""type"":""set"",""value"":[" & mixerNum & "," & targetInput.Text & "]}")
-                    Exit Select
                 Case "audioCompressorGain"
                     value = Math.Max(0, Math.Min(9, value + delta * multiplier)) ' Adjust gain
                     targetInput.Text = value.ToString("F1", CultureInfo.InvariantCulture)
                     Await MainWindow.JSONSend("{""id"":""audioCompressorGain"",""type"":""set"",""value"":[" & mixerNum & "," & targetInput.Text & "]}")
-                    Exit Select
             End Select
 
         End If
@@ -62,7 +57,7 @@ Public Class CompressorControl
     ''' CheckedChanged also fires when code sets Checked, so that sends a command too.
     ''' </summary>
     Private Async Sub CheckBoxaudioCompressorEnable_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxaudioCompressorEnable.CheckedChanged
-        Dim mixerNum As Integer = CType(Me.FindForm(), Gostream_vezerles.NewFirmware).AudioMixerSelectedIndex
+        Dim mixerNum As Integer = CType(Me.FindForm(), NewFirmware).AudioMixerSelectedIndex
 
         If Me.CheckBoxaudioCompressorEnable.Checked Then
             Await MainWindow.JSONSend("{""id"":""audioCompressorEnable"",""type"":""set"",""value"":[" & mixerNum & ",1]}")

@@ -25,7 +25,6 @@ Partial Public Class MainWindow
             ' length, and the payload starts at offset 5. BitConverter reads in machine byte
             ' order, which is low byte first on the little-endian machines Windows runs on.
             Dim jsonStart As Integer = 5
-            Dim jsonEnd As Integer = jsonStart + BitConverter.ToUInt16(packet, 3)
 
             ' Ellenőrizzük, hogy a teljes csomaghossz egyezik-e az előre megadott hosszal
             If jsonLength + 5 <> packet.Length Then
@@ -45,7 +44,7 @@ Partial Public Class MainWindow
             End If
 
             ' JSON adat kinyerése a csomagból
-            Dim jsonData As Byte() = packet.Skip(5).Take(jsonLength).ToArray()
+            Dim jsonData As Byte() = packet.Skip(jsonStart).Take(jsonLength).ToArray()
             ' The slice taken from offset 5 is jsonLength bytes long, so it runs to the end of the
             ' packet and its last two bytes are the CRC. For a 30-byte packet the length field is
             ' 25, the slice covers bytes 5 to 29, and the JSON itself is bytes 5 to 27. The CRC

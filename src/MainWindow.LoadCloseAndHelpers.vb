@@ -75,9 +75,7 @@ Partial Public Class MainWindow
 #Region "Prepare Json"
     Private Function PrepareJson(json As String) As String
         ' Remove all line breaks and spaces you do not need
-        Dim preparedJson As String = json.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Trim()
-
-        Return preparedJson
+        Return json.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Trim()
     End Function
 #End Region
 
@@ -115,10 +113,10 @@ Partial Public Class MainWindow
     Private Function CalculateCRC16(data As Byte(), length As Integer) As UShort
         Dim crc As UShort = &HFFFF
         For i As Integer = 0 To length - 1
-            crc = crc Xor CType(data(i), UShort)
+            crc = crc Xor data(i)
             For j As Integer = 0 To 7
                 If (crc And &H1US) <> 0 Then
-                    crc = CUShort((crc >> 1) Xor &HA001US)
+                    crc = (crc >> 1) Xor &HA001US
                 Else
                     crc >>= 1
                 End If
@@ -546,7 +544,6 @@ Partial Public Class MainWindow
                 Dim root As JsonElement = JsonDocument.Parse(response).RootElement
                 Dim versionElement As JsonElement = Nothing
                 If root.TryGetProperty("verzio", versionElement) Then
-                    versionElement = root.GetProperty("verzio")
                     Dim versionText As String = versionElement.GetString()
                     If Not String.IsNullOrEmpty(versionText) Then
                         Return New Version(versionText)
