@@ -2,7 +2,6 @@ Imports System.Net.Sockets
 Imports System.Threading
 Imports System.IO
 Imports System.Text.Json.Serialization
-Imports Gostream_vezerles.Schemas
 Imports System.Text
 Imports System.Text.Json
 Imports System.Drawing.Imaging

@@ -4,7 +4,6 @@ Imports System.Dynamic
 Imports System.Globalization
 Imports System.IO
 Imports System.Net.Sockets
-Imports System.Reflection.Metadata
 Imports System.Runtime.CompilerServices
 Imports System.Text
 Imports System.Text.Json.Nodes

@@ -1,9 +1,7 @@
 Imports System.Collections.Concurrent
-Imports System.Net.Http.Json
 Imports System.Net.NetworkInformation
 Imports System.Net.Sockets
 Imports System.Reflection.Emit
-Imports System.Reflection.Metadata
 Imports System.Runtime.ConstrainedExecution
 Imports System.Text.Json
 Imports System.Text.Json.Nodes
