@@ -3,8 +3,7 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports System.Text
 
-' Jobs 2 to 9 and 12: the jobs that talk to the device, through the shown main window and the
-' device stand-in.
+' The jobs that talk to the device, through the shown main window and the device stand-in.
 <Collection("Program")>
 Public Class DeviceTests
 

@@ -1,4 +1,4 @@
-' Job 13: the "?" of a custom title bar opens the help window with that window's text.
+' The "?" of a custom title bar opens the help window with that window's text.
 <Collection("Program")>
 Public Class HelpWindowTests
 

@@ -1,4 +1,4 @@
-' Job 9: the macros window, with the macros the device stand-in reports.
+' The macros window, with the macros the device stand-in reports.
 <Collection("Program")>
 Public Class MacrosTests
 

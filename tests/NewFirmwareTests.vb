@@ -1,4 +1,4 @@
-' Job 11: the firmware control window, filled from the device stand-in's replies.
+' The firmware control window, filled from the device stand-in's replies.
 <Collection("Program")>
 Public Class NewFirmwareTests
 

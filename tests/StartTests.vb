@@ -1,6 +1,6 @@
 Imports System.IO
 
-' Jobs 1, 14, 15 and 16: the start, the title bar, saved settings and the update window.
+' The start, the title bar, saved settings and the update window.
 <Collection("Program")>
 Public Class StartTests
 

@@ -1,6 +1,6 @@
 Imports System.IO
 
-' Job 10: the video download window, with the FTP stand-in serving stubs/ftp on 127.0.0.1.
+' The video download window, with the FTP stand-in serving stubs/ftp on 127.0.0.1.
 <Collection("Program")>
 Public Class VideoDownloadTests
     Implements IDisposable
